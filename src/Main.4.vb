@@ -757,7 +757,7 @@ Partial Public Class Main
 
     End Sub
 
-    Private Sub ZG1_ContextMenuBuilder(ByVal sender As ZedGraph.ZedGraphControl, ByVal menuStrip As ContextMenuStrip, ByVal mousePt As System.Drawing.Point, ByVal objState As ZedGraph.ZedGraphControl.ContextMenuObjectState)
+    Private Sub ZG1_ContextMenuBuilder(ByVal sender As ZedGraph.ZedGraphControl, ByVal menuStrip As ContextMenuStrip, ByVal mousePt As System.Drawing.Point, ByVal objState As ZedGraph.ZedGraphControl.ContextMenuObjectState) Handles ZG1.ContextMenuBuilder
         Dim menuItem As ToolStripMenuItem
         'remove zoom out menu item...makes no sense looking at a chart
         'Use a Tag property of the MenuItem to uniquely identify it

@@ -84,6 +84,21 @@ Partial Public Class Main
 
     Dim DoingWrasp As Boolean = False
     Public WraspInfo As WraspInfoStruc = Nothing
+    'A point of the WRASP curve, and the motor data written with those points to a WRASP (.eng) file
+    Public Structure TimeThrust
+        Public time As Single
+        Public thrust As Single
+    End Structure
+    Public Structure WraspInfoStruc
+        Public MotorName As String
+        Public Diameter As Integer
+        Public Length As Integer
+        Public Delays As String
+        Public PropelWt As Single
+        Public TotalWt As Single
+        Public Manufacturer As String
+        Public pts As List(Of TimeThrust)
+    End Structure
 
     'Module-level variable to store the current script filename in
     Public CurrentPath As String
