@@ -498,7 +498,7 @@ Partial Public Class Main
 
         ' Clearing the name stops the dialog from preselecting the last file.
         OpenFileDialog1.FileName = ""
-        OpenFileDialog1.Filter = "MTD1 Files|*.mtd1"
+        OpenFileDialog1.Filter = "MTD1 Files|*.mtd1;*.MTD1"
         If OpenFileDialog1.ShowDialog() = DialogResult.OK Then
             OpenFileFromPath((OpenFileDialog1.FileName))
         End If
