@@ -26,7 +26,7 @@ Partial Class AboutBox1
         Me.OKButton.Location = New System.Drawing.Point(180, 90)
         Me.OKButton.Name = "OKButton"
         Me.OKButton.Size = New System.Drawing.Size(89, 28)
-        Me.OKButton.Text = "&OK"
+        Me.OKButton.Text = "OK"
         '
         'AboutBox1
         '
