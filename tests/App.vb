@@ -7,7 +7,7 @@ Imports System.Text
 ''' burn named on the command line. Every touch of a control goes through UI on the window's thread.
 ''' </summary>
 Public Module App
-    Public ReadOnly Dir As String = Path.Combine(Path.GetTempPath(), "brinera-tests-" & Process.GetCurrentProcess().Id)
+    Public ReadOnly Dir As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "brinera-tests-" & Process.GetCurrentProcess().Id)).FullName
     Public ReadOnly DeviceFile As String = Path.Combine(Dir, "logger.txt")
     Public ReadOnly BurnFile As String = Path.Combine(Dir, "burn.mtd1")
     Private window As BRINERA.Main
@@ -22,7 +22,6 @@ Public Module App
     End Property
 
     Private Sub Start()
-        Directory.CreateDirectory(Dir)
         Environment.SetEnvironmentVariable("HID_DEVICE_FILE", DeviceFile)
         WriteBurn(BurnFile)
         ' Saved settings that the window must restore.
@@ -134,12 +133,16 @@ Public Module App
         File.WriteAllText(fileName, sb.Append("</MotorData></Document>").ToString())
     End Sub
 
+    ''' <summary>After a command that may first ask to save changed data: answers No, then waits for the dialog that follows.</summary>
+    Public Sub DropChanges(ByVal nextButton As String)
+        WaitUntil(Function() OpenDialog(nextButton) OrElse OpenDialog("No"))
+        If UI(Function() OpenDialog("No")) Then Answer("No")
+    End Sub
+
     ''' <summary>Opens a test file through File > Open.</summary>
     Public Sub OpenFile(ByVal fileName As String)
         ClickLater(Main.OpenFileMenuItem)
-        ' Changed data is dropped first.
-        WaitUntil(Function() OpenDialog("Open") OrElse OpenDialog("No"))
-        If UI(Function() OpenDialog("No")) Then Answer("No")
+        DropChanges("Open")
         AnswerFile("Open", fileName)
         WaitUntil(Function() Main.ZG1.GraphPane.Title.Text.EndsWith(Path.GetFileNameWithoutExtension(fileName)))
     End Sub

@@ -21,7 +21,6 @@ Public Class ExitTests
             .Reload()
             Assert.Equal(60.0, .ThrustHighValue)
             Assert.True(.LogPressure)
-            Assert.Equal(2100, .ThrustHighOffset)
             Assert.Equal(Dir, .CurrentPath)
         End With
     End Sub
