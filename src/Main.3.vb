@@ -126,11 +126,7 @@ Partial Public Class Main
 
       ' Cancelling the dialog keeps the previous motor details, and recording still starts.
       If dlgResult = System.Windows.Forms.DialogResult.OK Then
-        PropellantName = pi.txt_propellant.Text
-        CaseDiameter = pi.cmb_Case.Text
-        NozzleThroatDia = pi.ThroatDia.Value
-        ExitDiameter = pi.ExitDia.Value
-        GrainCount = pi.Grains.Value
+        KeepPropellantInfo(pi)
       End If
 
 
@@ -157,6 +153,15 @@ Partial Public Class Main
       EnableCalibrateButtons()
     End If
 
+  End Sub
+
+  Private Sub KeepPropellantInfo(ByVal pi As PropellantInfo)
+    PropellantName = pi.txt_propellant.Text
+    CaseDiameter = pi.cmb_Case.Text
+    NozzleThroatDia = pi.ThroatDia.Value
+    ExitDiameter = pi.ExitDia.Value
+    GrainCount = pi.Grains.Value
+    Notes = pi.Comments.Text
   End Sub
 
   Private Sub btnStopLogging_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnStopLogging.Click

@@ -772,6 +772,53 @@ Partial Public Class Main
     Private Sub TrimToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrimToolStripMenuItem.Click
         TrimCurve()
     End Sub
+    Private Sub PoundsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PoundsToolStripMenuItem.Click
+        Metric = False
+        PoundsToolStripMenuItem.Checked = True
+        NewtonsToolStripMenuItem.Checked = False
+        ChangetoEnglish(Me)
+    End Sub
+
+    Private Sub NewtonsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewtonsToolStripMenuItem.Click
+        Metric = True
+        NewtonsToolStripMenuItem.Checked = True
+        PoundsToolStripMenuItem.Checked = False
+        ChangetoMetric(Me)
+    End Sub
+
+    Private Sub RevisePropellantInfoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RevisePropellantInfoToolStripMenuItem.Click
+        Dim pi As New PropellantInfo
+        If pi.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
+            KeepPropellantInfo(pi)
+            FileDirty = True
+        End If
+    End Sub
+
+    Private Sub SaveWRASPFileToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveWRASPFileToolStripMenuItem.Click
+        'click points on the thrust curve, then Done Entering Points
+        DoingWrasp = True
+        ZG1.GraphPane.CurveList.Item("Wrasp").IsVisible = True
+        btn_WraspDone.Visible = True
+        ZG1.Invalidate()
+    End Sub
+
+    Private Sub btn_WraspDone_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_WraspDone.Click
+        Dim wi As New Wrasp_Info
+        DoingWrasp = False
+        btn_WraspDone.Visible = False
+        wi.ShowDialog()
+    End Sub
+
+    Private Sub ExportToClipboardToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExportToClipboardToolStripMenuItem.Click
+        Dim l As New List(Of ThrustPressure)
+        Dim text As New System.Text.StringBuilder("Time" & vbTab & "Thrust" & vbTab & "Pressure" & vbCrLf)
+        LoadList(l)
+        For Each tp As ThrustPressure In l
+            text.Append(tp.time.ToString("f3") & vbTab & tp.Thrust.ToString("f3") & vbTab & tp.Pressure.ToString("f3") & vbCrLf)
+        Next
+        Clipboard.SetText(text.ToString)
+    End Sub
+
     Private Sub ClearResults()
         MaxThrust.Value = 0
         MaxPressure.Value = 0

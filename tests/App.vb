@@ -68,23 +68,29 @@ Public Module App
         Main.BeginInvoke(New Action(Sub() item.PerformClick()))
     End Sub
 
-    ''' <summary>Waits for a dialog with a button of that text, lets fill set its boxes, then clicks the button.</summary>
+    ''' <summary>
+    ''' Waits for a dialog with a button of that text, lets fill set its boxes, then clicks the
+    ''' button and waits until the dialog has closed or opened another.
+    ''' </summary>
     Public Function Answer(ByVal buttonText As String, Optional ByVal fill As Action(Of Form) = Nothing) As Form
         Dim found As Form = Nothing
+        Dim clicked As Boolean = False
         WaitUntil(Function() OpenDialog(buttonText, found))
-        UI(Sub()
-               If fill IsNot Nothing Then fill(found)
-               FindButton(found, buttonText).PerformClick()
-           End Sub)
+        If fill IsNot Nothing Then UI(Sub() fill(found))
+        Main.BeginInvoke(New Action(Sub()
+                                        clicked = True
+                                        FindButton(found, buttonText).PerformClick()
+                                    End Sub))
+        WaitUntil(Function() clicked AndAlso (Not found.Visible OrElse Application.OpenForms.Cast(Of Form)().SkipWhile(Function(f) f IsNot found).Skip(1).Any(Function(f) f.Visible)))
         Return found
     End Function
 
     ' Mono sets Visible before a form has loaded; Shown comes after.
     Private ReadOnly ShownRaised As Reflection.FieldInfo = GetType(Form).GetField("shown_raised", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
 
-    ''' <summary>True, with the dialog, when a form other than the window has been shown with a button of that text.</summary>
+    ''' <summary>True, with the newest dialog, when a form other than the window has been shown with a button of that text.</summary>
     Public Function OpenDialog(ByVal buttonText As String, Optional ByRef found As Form = Nothing) As Boolean
-        found = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f IsNot window AndAlso f.Visible AndAlso CBool(ShownRaised.GetValue(f)) AndAlso FindButton(f, buttonText) IsNot Nothing)
+        found = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f IsNot window AndAlso f.Visible AndAlso CBool(ShownRaised.GetValue(f)) AndAlso FindButton(f, buttonText) IsNot Nothing)
         Return found IsNot Nothing
     End Function
 
