@@ -103,6 +103,31 @@ Public Class FileJobsTests
         Assert.Equal(average, UI(Function() Marks()(0)))
     End Sub
 
+    <Fact>
+    Public Sub ChangedDataIsSavedWhenOpenAsks()
+        OpenFile(BurnFile)
+        UI(Sub() Main.TrimToolStripMenuItem.PerformClick())
+        Dim saved As String = Path.Combine(Dir, "asked.MTD1")
+        ClickLater(Main.OpenFileMenuItem)
+        Assert.Equal("Data has Changed.", Answer("Yes").Text)
+        AnswerFile("Save", saved)
+        AnswerFile("Open", BurnFile)
+        WaitUntil(Function() ThrustCurve().NPts = 800)
+        Assert.Contains("<Trimmed>True</Trimmed>", File.ReadAllText(saved))
+    End Sub
+
+    <Fact>
+    Public Sub ABrokenFileOpensEmpty()
+        Dim broken As String = Path.Combine(Dir, "broken.mtd1")
+        File.WriteAllText(broken, "<Document><MotorData><Item><Time>0")
+        TrimAndAnalyze()
+        ClickLater(Main.OpenFileMenuItem)
+        DropChanges("Open")
+        AnswerFile("Open", broken)
+        WaitUntil(Function() ThrustCurve().NPts = 0)
+        UI(Sub() Assert.Equal("", Main.MotorClass.Text))
+    End Sub
+
     ''' <summary>The texts drawn on the graph: the thrust average first.</summary>
     Private Shared Function Marks() As List(Of String)
         Return Main.ZG1.GraphPane.GraphObjList.OfType(Of TextObj)().Select(Function(t) t.Text).ToList()
