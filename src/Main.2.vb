@@ -466,6 +466,7 @@ Partial Public Class Main
     Private Sub TurnoffWrasp()
         DoingWrasp = False
         ZG1.GraphPane.CurveList.Item("Wrasp").IsVisible = False
+        btn_WraspDone.Visible = False
 
 
     End Sub

@@ -772,18 +772,15 @@ Partial Public Class Main
     Private Sub TrimToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrimToolStripMenuItem.Click
         TrimCurve()
     End Sub
-    Private Sub PoundsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PoundsToolStripMenuItem.Click
-        Metric = False
-        PoundsToolStripMenuItem.Checked = True
-        NewtonsToolStripMenuItem.Checked = False
-        ChangetoEnglish(Me)
-    End Sub
-
-    Private Sub NewtonsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewtonsToolStripMenuItem.Click
-        Metric = True
-        NewtonsToolStripMenuItem.Checked = True
-        PoundsToolStripMenuItem.Checked = False
-        ChangetoMetric(Me)
+    Private Sub UnitsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PoundsToolStripMenuItem.Click, NewtonsToolStripMenuItem.Click
+        Metric = sender Is NewtonsToolStripMenuItem
+        NewtonsToolStripMenuItem.Checked = Metric
+        PoundsToolStripMenuItem.Checked = Not Metric
+        If Metric Then
+            ChangetoMetric(Me)
+        Else
+            ChangetoEnglish(Me)
+        End If
     End Sub
 
     Private Sub RevisePropellantInfoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RevisePropellantInfoToolStripMenuItem.Click
