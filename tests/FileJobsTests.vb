@@ -12,20 +12,6 @@ Public Class FileJobsTests
     End Function
 
     <Fact>
-    Public Sub StartOpensTheNamedFileAndRestoresSettings()
-        Dim m As BRINERA.Main = Main
-        UI(Sub()
-               Assert.Equal("Thrust Curve", m.Text.Substring(0, 12))
-               Assert.Equal(50.0, CDbl(m.ValueT1.Value))
-               Assert.Equal(100, m.ZeroOffsetT.Value)
-               Assert.Equal(2100, m.OffsetT.Value)
-               Assert.Equal(1000.0, CDbl(m.ValueP1.Value))
-               Assert.False(m.LogPressure.Checked)
-               Assert.Equal(New Point(10, 20), m.Location)
-           End Sub)
-    End Sub
-
-    <Fact>
     Public Sub OpenShowsTheCurveAndMotorData()
         OpenFile(BurnFile)
         UI(Sub()

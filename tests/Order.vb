@@ -1,13 +1,13 @@
 Imports Xunit.Abstractions
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
-<Assembly: TestCollectionOrderer("BRINERA.Tests.ExitLast", "BRINERA.Tests")>
+<Assembly: TestCollectionOrderer("BRINERA.Tests.WindowOrder", "BRINERA.Tests")>
 
-''' <summary>Runs the tests that close the one window after all the others.</summary>
-Public Class ExitLast
+''' <summary>Runs the test of the window as it starts first, and the one that closes it last.</summary>
+Public Class WindowOrder
     Implements ITestCollectionOrderer
 
     Public Function OrderTestCollections(ByVal collections As IEnumerable(Of ITestCollection)) As IEnumerable(Of ITestCollection) Implements ITestCollectionOrderer.OrderTestCollections
-        Return collections.OrderBy(Function(c) c.DisplayName.Contains("ExitTests"))
+        Return collections.OrderBy(Function(c) If(c.DisplayName.Contains("StartTests"), 0, If(c.DisplayName.Contains("ExitTests"), 2, 1)))
     End Function
 End Class
