@@ -52,7 +52,6 @@ Public Module App
             If Now > deadline Then Throw New TimeoutException("the window did not open")
             Thread.Sleep(100)
         Loop Until window IsNot Nothing AndAlso window.IsHandleCreated AndAlso CBool(ShownRaised.GetValue(window))
-        window.Invoke(New Action(Sub() Application.DoEvents()))
     End Sub
 
     Public Sub UI(ByVal action As Action)
@@ -106,6 +105,16 @@ Public Module App
     Private Function FindButton(ByVal f As Form, ByVal text As String) As Button
         Return Controls(f).OfType(Of Button)().FirstOrDefault(Function(b) b.Text = text AndAlso b.Visible AndAlso b.Enabled)
     End Function
+
+    ''' <summary>Where time t and thrust y of the graph lie on the screen, for xdotool.</summary>
+    Public Function OnScreen(ByVal t As Double, ByVal y As Double) As Point
+        Return UI(Function() Main.ZG1.PointToScreen(Point.Round(Main.ZG1.GraphPane.GeneralTransform(t, y, ZedGraph.CoordType.AxisXYScale))))
+    End Function
+
+    ''' <summary>Real mouse and keys on the test display.</summary>
+    Public Sub Xdotool(ByVal args As String)
+        Process.Start("xdotool", args).WaitForExit()
+    End Sub
 
     ''' <summary>Waits until the condition holds on the window's thread.</summary>
     Public Sub WaitUntil(ByVal condition As Func(Of Boolean), Optional ByVal seconds As Integer = 20)

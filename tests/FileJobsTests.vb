@@ -74,8 +74,8 @@ Public Class FileJobsTests
     <Fact>
     Public Sub ShiftDragAveragesTheSpanAndKeepsItInTheFile()
         OpenFile(BurnFile)
-        Dim a As Point = UI(Function() Main.ZG1.PointToScreen(Point.Round(Main.ZG1.GraphPane.GeneralTransform(1.5, 20, CoordType.AxisXYScale))))
-        Dim b As Point = UI(Function() Main.ZG1.PointToScreen(Point.Round(Main.ZG1.GraphPane.GeneralTransform(2.0, 20, CoordType.AxisXYScale))))
+        Dim a As Point = OnScreen(1.5, 20)
+        Dim b As Point = OnScreen(2.0, 20)
         Xdotool("mousemove " & a.X & " " & a.Y & " sleep 0.3 keydown shift sleep 0.3 mousedown 1 sleep 0.3 mousemove " & (a.X + b.X) \ 2 & " " & a.Y & " sleep 0.3 mousemove " & b.X & " " & b.Y & " sleep 0.3 mouseup 1 sleep 0.3 keyup shift")
         WaitUntil(Function() Marks().Contains("Selected Avg."))
         Dim average As String = UI(Function() Marks()(0))
@@ -118,10 +118,6 @@ Public Class FileJobsTests
     Private Shared Function Marks() As List(Of String)
         Return Main.ZG1.GraphPane.GraphObjList.OfType(Of TextObj)().Select(Function(t) t.Text).ToList()
     End Function
-
-    Private Shared Sub Xdotool(ByVal args As String)
-        Process.Start("xdotool", args).WaitForExit()
-    End Sub
 
     <Fact>
     Public Sub AboutShowsNameAndVersion()

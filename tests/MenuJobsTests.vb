@@ -1,5 +1,3 @@
-Imports ZedGraph
-
 ''' <summary>Units, Revise Propellant Info, the WRASP file, Export to Clipboard and printing.</summary>
 Public Class MenuJobsTests
 
@@ -60,16 +58,8 @@ Public Class MenuJobsTests
         Assert.Contains("<Notes>second try</Notes>", xml)
     End Sub
 
-    Private Shared Function OnScreen(ByVal t As Double) As Point
-        Return UI(Function() Main.ZG1.PointToScreen(Point.Round(Main.ZG1.GraphPane.GeneralTransform(t, BurnThrust(t), CoordType.AxisXYScale))))
-    End Function
-
-    Private Shared Sub Xdotool(ByVal args As String)
-        Process.Start("xdotool", args).WaitForExit()
-    End Sub
-
     Private Shared Sub ClickOn(ByVal t As Double, Optional ByVal modifier As String = Nothing)
-        Dim p As Point = OnScreen(t)
+        Dim p As Point = OnScreen(t, BurnThrust(t))
         Xdotool("mousemove " & p.X & " " & p.Y & " sleep 0.3" & If(modifier Is Nothing, "", " keydown " & modifier & " sleep 0.3") & " click 1 sleep 0.3" & If(modifier Is Nothing, "", " keyup " & modifier & " sleep 0.3"))
     End Sub
 
