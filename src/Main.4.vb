@@ -244,8 +244,10 @@ Partial Public Class Main
                 Exit Sub
             End If
         Loop
-        BurnEndlocation = FindEnd(l, StartLoc)
-        ' Uses 20 samples after the burn end when at least 26 remain; otherwise uses what is left.
+        ' FindEnd gives l.Count when the burn runs to the end of the list; the end read here is at
+        ' most the last sample.
+        BurnEndlocation = Math.Min(FindEnd(l, StartLoc), l.Count - 1)
+        ' Averages the 21 samples from the burn end on when at least 26 remain; otherwise what is left.
         If l.Count > BurnEndlocation + 25 Then
             EndLoc = 20
         Else
@@ -255,7 +257,7 @@ Partial Public Class Main
         For j As Integer = BurnEndlocation To BurnEndlocation + EndLoc
             CaseEndPt += l(j).Thrust
         Next
-        CaseEndPt = CaseEndPt / EndLoc
+        CaseEndPt = CaseEndPt / (EndLoc + 1)
         StartAdjustImpulse = ImpulseTarget - CaseEndPt
         'Calculate the impulse in the 
         SampleTime = l(2).time - l(1).time

@@ -137,11 +137,11 @@ Public Module App
         Return 0.6
     End Function
 
-    ''' <summary>Writes the made-up burn, 4 s at 200 samples a second, as an untrimmed test file.</summary>
-    Public Sub WriteBurn(ByVal fileName As String, Optional ByVal metric As Boolean = False)
+    ''' <summary>Writes the made-up burn, 4 s at 200 samples a second or the first samples of it, as an untrimmed test file.</summary>
+    Public Sub WriteBurn(ByVal fileName As String, Optional ByVal metric As Boolean = False, Optional ByVal samples As Integer = 800)
         Dim sb As New StringBuilder("<Document><MotorData><Propellant>KNSU</Propellant><CaseDiameter>38 mm</CaseDiameter><Notes>static test</Notes>")
         sb.Append("<Trimmed>False</Trimmed><Analysed>False</Analysed><Metric>" & metric & "</Metric>")
-        For i As Integer = 0 To 799
+        For i As Integer = 0 To samples - 1
             Dim t As Double = i * 0.005
             sb.AppendFormat(CultureInfo.InvariantCulture, "<Item><Time>{0:f3}</Time><Thrust>{1:f3}</Thrust><Pressure>{2:f3}</Pressure></Item>", t, BurnThrust(t), BurnThrust(t) * 12)
         Next

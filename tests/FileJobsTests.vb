@@ -38,9 +38,18 @@ Public Class FileJobsTests
                Assert.Equal(0.0, pts(0).X)
                Assert.InRange(pts.Count, 330, 380)
                Assert.InRange(pts.Max(Function(p) p.Y), 38.5, 39.5)
-               Assert.InRange(pts.Last().Y, -0.2, 0.2)
+               ' The empty case's 0.6 lb is taken out in full.
+               Assert.Equal(0.0, pts.Last().Y, 3)
                Assert.False(Main.TrimToolStripMenuItem.Available)
            End Sub)
+        ' A recording stopped 0.1 s after the tail-off: the burn runs to the end of the list.
+        Dim stoppedEarly As String = Path.Combine(Dir, "stopped.mtd1")
+        WriteBurn(stoppedEarly, samples:=560)
+        OpenFile(stoppedEarly)
+        ClickLater(Main.TrimToolStripMenuItem)
+        WaitUntil(Function() Not Main.TrimToolStripMenuItem.Available OrElse OpenDialog("OK"))
+        Assert.False(UI(Function() OpenDialog("OK")), "Trim reported a problem")
+        UI(Sub() Assert.Equal(0.0, ThrustPoints()(0).X))
     End Sub
 
     <Fact>
