@@ -75,16 +75,24 @@ Public Class MenuJobsTests
         ClickOn(2.0, "ctrl")
         WaitUntil(Function() Main.ZG1.GraphPane.CurveList("Wrasp").NPts = 2)
         ClickLater(Main.btn_WraspDone)
-        Answer("OK", Sub(f)
-                         Dim wi As BRINERA.Wrasp_Info = CType(f, BRINERA.Wrasp_Info)
-                         Assert.Equal("38", wi.Diameter.Text)
-                         wi.txt_MotorName.Text = "H142"
-                         wi.Length.Text = "200"
-                         wi.txt_Delays.Text = "6"
-                         wi.PropelWt.Text = "0.12"
-                         wi.TotalWt.Text = "0.3"
-                         wi.txt_Manufacturer.Text = "Test"
-                     End Sub)
+        ' OK runs, and saves, where the decimal separator is a comma: a call into the window
+        ' takes the caller's culture.
+        Dim culture As Globalization.CultureInfo = Thread.CurrentThread.CurrentCulture
+        Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+        Try
+            Answer("OK", Sub(f)
+                             Dim wi As BRINERA.Wrasp_Info = CType(f, BRINERA.Wrasp_Info)
+                             Assert.Equal("38", wi.Diameter.Text)
+                             wi.txt_MotorName.Text = "H142"
+                             wi.Length.Text = "200"
+                             wi.txt_Delays.Text = "6"
+                             wi.PropelWt.Text = "0.12"
+                             wi.TotalWt.Text = "0.3"
+                             wi.txt_Manufacturer.Text = "Test"
+                         End Sub)
+        Finally
+            Thread.CurrentThread.CurrentCulture = culture
+        End Try
         AnswerFile("Save", eng)
         WaitUntil(Function() File.Exists(eng) AndAlso Not Main.btn_WraspDone.Visible)
         ' 36.897 lb and 30.690 lb in the file, in newtons.
