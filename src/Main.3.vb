@@ -27,11 +27,11 @@ Partial Public Class Main
     Next
     TurnoffWrasp()
     ClearResults()
-    ' Any failure while opening or parsing is swallowed, leaving the graph empty or holding the
+    ' A failure while opening or parsing is reported, leaving the graph empty or holding the
     ' points read so far.
     Try
 
-      Dim outfile As FileStream = New FileStream(fname, FileMode.Open, FileAccess.Read)
+      Using outfile As FileStream = New FileStream(fname, FileMode.Open, FileAccess.Read)
       ' The menu is shown before reading so that a stored Trimmed value of True can hide it again
       ' inside ReadXMLFile.
       TrimToolStripMenuItem.Visible = True
@@ -41,7 +41,9 @@ Partial Public Class Main
       AddSubTitle(Path.GetFileNameWithoutExtension(fname))
       CurrentPath = Path.GetDirectoryName(fname)
       outfile.Close()
+      End Using
     Catch
+      MsgBox("There was a problem opening " & fname, MsgBoxStyle.Critical)
     End Try
     ZG1.AxisChange()
     ZG1.Invalidate()
@@ -180,7 +182,7 @@ Partial Public Class Main
     End If
     ' The raw file is written before TrimCurve and AnalyseCurve change the curves, so the
     ' untrimmed run is always kept on disk.
-    dn = dn & DateTime.Now.ToString("dd-MMM-yy hhmm") & "-Raw.MTD1"
+    dn = dn & DateTime.Now.ToString("dd-MMM-yy HHmm") & "-Raw.MTD1"
     Trimmed = False
     Analysed = False
     SaveData(dn)

@@ -44,6 +44,7 @@ Partial Public Class Main
             AnalyzeToolStripMenuItem.Visible = False
             Analysed = True
         Catch
+            MsgBox("There was a problem analyzing this curve.", MsgBoxStyle.Critical)
         End Try
         Exit Sub
 

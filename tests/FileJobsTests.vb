@@ -119,6 +119,8 @@ Public Class FileJobsTests
         ClickLater(Main.OpenFileMenuItem)
         DropChanges("Open")
         AnswerFile("Open", broken)
+        ' The failure is reported.
+        Answer("OK")
         WaitUntil(Function() ThrustCurve().NPts = 0)
         UI(Sub() Assert.Equal("", Main.MotorClass.Text))
     End Sub
