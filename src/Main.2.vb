@@ -45,12 +45,14 @@ Partial Public Class Main
         ' window. It also registers again if the handle is ever recreated.
         UsbLogger.RegisterHandle(Me.Handle)
     End Sub
+    ' Held while the window is open, so a second copy finds it owned.
+    Dim app As System.Threading.Mutex
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Dim ok As Boolean
         ' ok is False when another process already owns this named mutex. In that case End stops
         ' this second instance before any settings are loaded.
-        Dim app As New System.Threading.Mutex(True, "TCL Running", ok)
+        app = New System.Threading.Mutex(True, "TCL Running", ok)
         If Not ok Then
             End
         End If
@@ -152,6 +154,7 @@ Partial Public Class Main
     Private Sub UsbLogger_OnSpecifiedDeviceRemoved(ByVal sender As Object, ByVal e As System.EventArgs) Handles UsbLogger.OnSpecifiedDeviceRemoved
         If Me.InvokeRequired Then
             Me.Invoke(New EventHandler(AddressOf UsbLogger_OnSpecifiedDeviceRemoved), New Object() {sender, e})
+            Exit Sub
         End If
         txt_Connect.Text = "Not Connected"
         txt_Connect.BackColor = Color.Red

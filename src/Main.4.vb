@@ -586,7 +586,7 @@ Partial Public Class Main
         Dim CharsToLastPos As Integer
 
         i = 0
-        NoOfTokens = UBound(TokenSeparators)
+        NoOfTokens = UBound(TokenSeparators) + 1
         Do
             MinCharPos = 0
             ActualSeparator = -1
@@ -741,11 +741,13 @@ Partial Public Class Main
         imageLocation.Width = CType(e.MarginBounds.Left + (e.MarginBounds.Width - boxResults.ClientRectangle.Width) / 2, Single)
 
         e.Graphics.DrawImage(bmp, imageLocation.Width, imageLocation.Height)
+        bmp.Dispose()
 
         ' Return the original size
         Dim g As System.Drawing.Graphics = Me.CreateGraphics()
         ' Restores the on-screen size, which the print layout changed.
         myMasterPane.ReSize(g, saveRect)
+        g.Dispose()
 
     End Sub
     Private Sub PrintPreviewToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintPreviewToolStripMenuItem.Click
