@@ -1,9 +1,3 @@
-Imports System.IO.Ports
-Imports System.Runtime.InteropServices.Marshal
-Imports System.Drawing.Printing
-Imports System.Math
-Imports System.Object
-Imports UsbLibrary
 Imports ZedGraph
 
 Partial Public Class Main

@@ -1,16 +1,6 @@
-Imports CA.UsbLibrary
-
 Imports System.Threading
-Imports System.Runtime.InteropServices 'Needed for the DLLImport Prefix used in Declare Sections
-Imports System.IO 'Used for logging
-
-Imports System.Text 'Needed for the StringBuilder object
-
-
-Imports System
+Imports System.IO
 Imports System.Xml
-
-Imports ZeddyGraph = ZedGraph
 
 
 Partial Public Class Main
@@ -319,7 +309,7 @@ Partial Public Class Main
 
   End Function
 
-  Public Function ReadXMLFile(ByVal name As FileStream, ByVal zeb As ZeddyGraph.GraphPane) As Boolean
+  Public Function ReadXMLFile(ByVal name As FileStream, ByVal zeb As ZedGraph.GraphPane) As Boolean
     Dim myXmlDocument As New XmlDocument
     myXmlDocument.Load(name)
     Dim time As Single

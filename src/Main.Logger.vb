@@ -1,12 +1,5 @@
-Imports Microsoft.Win32
 Imports UsbLibrary
-Imports System.Threading
-Imports System.IO
-Imports System.Math
-Imports System.IO.Ports
 Imports ZedGraph
-Imports FarPoint.Win
-Imports System.Net.Sockets
 
 Partial Public Class Main
     Inherits System.Windows.Forms.Form
