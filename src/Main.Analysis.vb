@@ -158,10 +158,10 @@ Partial Public Class Main
                 FindAvg.Pressure = p / (CType(BurnTime.Value, Single) * 200)
             End If
         Else
-            Dim enabledTime As Integer
+            Dim sampleCount As Integer
             Dim startavg As Integer
             Dim stopavg As Integer
-            enabledTime = 0
+            sampleCount = 0
             startavg = 0
             stopavg = 0
             'Find the start and stop record...
@@ -174,12 +174,12 @@ Partial Public Class Main
             For a As Integer = startavg To stopavg
                 p += l(a).Pressure
                 t += l(a).Thrust
-                enabledTime += 1
+                sampleCount += 1
             Next
-            ' If stopavg is below startavg the loop adds nothing and enabledTime is 0, so Double
+            ' If stopavg is below startavg the loop adds nothing and sampleCount is 0, so Double
             ' division gives NaN or Infinity, not an exception.
-            FindAvg.Thrust = t / enabledTime
-            FindAvg.Pressure = p / enabledTime
+            FindAvg.Thrust = t / sampleCount
+            FindAvg.Pressure = p / sampleCount
         End If
 
     End Function
@@ -216,7 +216,7 @@ Partial Public Class Main
         CaseEndPt = 0
         FuelSlope = 0
         Dim Correctedlist As List(Of Double)
-        Dim temp As Double
+        Dim burnImpulse As Double
         Dim mypair As ThrustPressure
         BurnStartlocation = FindStartLoc(l)
         If BurnStartlocation > 20 Then
@@ -256,10 +256,10 @@ Partial Public Class Main
         StartAdjustImpulse = ImpulseTarget - CaseEndPt
         'Calculate the impulse in the 
         SampleTime = l(2).time - l(1).time
-        ' temp is the raw trapezoid impulse over the burn and is the denominator of the ratio
+        ' burnImpulse is the raw trapezoid impulse over the burn and is the denominator of the ratio
         ' below; it must be summed before any sample is changed.
         For i As Integer = BurnStartlocation To BurnEndlocation - 1
-            temp += ((l(i + 1).Thrust + l(i).Thrust) / 2) * SampleTime
+            burnImpulse += ((l(i + 1).Thrust + l(i).Thrust) / 2) * SampleTime
         Next
 
         'Now make the corrected curve, use the input curve for the pre-burn period
@@ -280,11 +280,11 @@ Partial Public Class Main
         Next
         For i As Integer = BurnStartlocation To BurnEndlocation - 1
             ' l(i) is overwritten only after this sum is taken, and l(i + 1) is still untouched,
-            ' so candidateImpulse adds raw thrust on the same basis as temp and the ratio ends
+            ' so candidateImpulse adds raw thrust on the same basis as burnImpulse and the ratio ends
             ' near 1.
             candidateImpulse += ((l(i + 1).Thrust + l(i).Thrust) / 2) * SampleTime
             'StartAdjustImpulse is in the process of being reduced as the thrust is increased
-            AdjustedThrust = ((StartAdjustImpulse) * (1 - (candidateImpulse / temp))) + CaseEndPt
+            AdjustedThrust = ((StartAdjustImpulse) * (1 - (candidateImpulse / burnImpulse))) + CaseEndPt
             Correctedlist.Add(l(i).Thrust - AdjustedThrust)
             mypair.Thrust = l(i).Thrust - AdjustedThrust
             mypair.time = l(i).time
@@ -307,12 +307,12 @@ Partial Public Class Main
 
     Private Function Slope(ByVal l As List(Of ThrustPressure), ByVal s As Integer, ByVal count As Integer) As Single
         'the count can be zero !
-        Dim DeltaT As Integer
+        Dim SampleCount As Integer
         Dim sumT As Double
         Dim sumT_2 As Double
         Dim sumTDt As Double
         Dim sumTht As Double
-        DeltaT = 0
+        SampleCount = 0
         sumT = 0
         sumT_2 = 0
         sumTDt = 0
@@ -322,11 +322,11 @@ Partial Public Class Main
             sumTht += l(i).Thrust
             sumTDt += l(i).time * l(i).Thrust
             sumT_2 += l(i).time * l(i).time
-            DeltaT += 1
+            SampleCount += 1
         Next
         ' Least-squares slope of thrust against time. Thrust 0, 1, 2 at 0, 0.005 and 0.01 s gives
         ' 200 per second. Fewer than 2 samples make the denominator 0.
-        Slope = ((DeltaT * sumTDt) - (sumT * sumTht)) / ((DeltaT * sumT_2) - (sumT * sumT))
+        Slope = ((SampleCount * sumTDt) - (sumT * sumTht)) / ((SampleCount * sumT_2) - (sumT * sumT))
 
     End Function
     Private Function FindStart(ByVal l As List(Of ThrustPressure)) As Integer

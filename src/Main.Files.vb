@@ -206,7 +206,7 @@ Partial Public Class Main
   End Sub
 
   Public Sub SaveData(ByVal filename As String)
-    Dim ThurstPressurelist As New System.Collections.Generic.List(Of ThrustPressure)
+    Dim ThrustPressureList As New System.Collections.Generic.List(Of ThrustPressure)
     Dim outfile As FileStream = New FileStream(filename, FileMode.Create)
     Dim blnPressurePlotted As Boolean = False
     If ZG1.GraphPane.CurveList("Pressure").NPts > 0 Then
@@ -221,11 +221,11 @@ Partial Public Class Main
       If blnPressurePlotted Then
         TP.Pressure = ZG1.GraphPane.CurveList.Item("Pressure").Points.Item(i).Y
       End If
-      ThurstPressurelist.Add(TP)
+      ThrustPressureList.Add(TP)
 
     Next
 
-    WriteXMLFile(outfile, ThurstPressurelist)
+    WriteXMLFile(outfile, ThrustPressureList)
     outfile.Close()
 
   End Sub
@@ -233,8 +233,8 @@ Partial Public Class Main
     SaveFile()
   End Sub
 
-  Public Function WriteXMLFile(ByVal name As FileStream, ByVal lb As List(Of ThrustPressure)) As Boolean
-    Dim myXmlTextWriter As New Xml.XmlTextWriter(name, Nothing)
+  Public Function WriteXMLFile(ByVal stream As FileStream, ByVal points As List(Of ThrustPressure)) As Boolean
+    Dim myXmlTextWriter As New Xml.XmlTextWriter(stream, Nothing)
     Dim FileVersion As Integer = 1
     With (myXMLTextWriter)
       .Formatting = Formatting.Indented
@@ -271,7 +271,7 @@ Partial Public Class Main
       .WriteElementString("EndTime", EndTime.ToString("H:mm:ss.ffff"))
       .WriteElementString("Count", PointCnt.ToString)
 
-      For Each p As ThrustPressure In lb
+      For Each p As ThrustPressure In points
         .WriteStartElement("Item")
 
         .WriteElementString("Time", p.time.ToString("f3"))
@@ -309,9 +309,9 @@ Partial Public Class Main
 
   End Function
 
-  Public Function ReadXMLFile(ByVal name As FileStream, ByVal zeb As ZedGraph.GraphPane) As Boolean
+  Public Function ReadXMLFile(ByVal stream As FileStream, ByVal pane As ZedGraph.GraphPane) As Boolean
     Dim myXmlDocument As New XmlDocument
-    myXmlDocument.Load(name)
+    myXmlDocument.Load(stream)
     Dim time As Single
     Dim thrust As Single
     Dim Pres As Single

@@ -39,17 +39,17 @@ Partial Public Class Main
         UsbLogger.RegisterHandle(Me.Handle)
     End Sub
     ' Held while the window is open, so a second copy finds it owned.
-    Dim app As System.Threading.Mutex
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Dim instanceMutex As System.Threading.Mutex
+    Private Sub Main_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Dim ok As Boolean
         ' ok is False when another process already owns this named mutex. In that case End stops
         ' this second instance before any settings are loaded.
-        app = New System.Threading.Mutex(True, "TCL Running", ok)
+        instanceMutex = New System.Threading.Mutex(True, "TCL Running", ok)
         If Not ok Then
             End
         End If
-        GC.KeepAlive(app)
+        GC.KeepAlive(instanceMutex)
 
 
         ' Upgrade runs only while IUpgraded is False. The flag is written to disk by the Save call
@@ -155,7 +155,7 @@ Partial Public Class Main
         DisableAllButtons()
 
     End Sub
-    Dim counter1 As Integer
+    Dim samplesSinceRedraw As Integer
 
     ''' <summary>
     ''' An exception while parsing or drawing drops only the current sample.
@@ -220,15 +220,15 @@ Partial Public Class Main
                     ' clock.
                     LogTime = LogTime + TimeIncrement
 
-                    ' counter1 is shared with the live bar view. Points are added on every sample,
-                    ' but the graph is redrawn only on every 102nd sample to keep up with the data
-                    ' rate.
-                    If counter1 > 100 Then
+                    ' samplesSinceRedraw is shared with the live bar view. Points are added on every
+                    ' sample, but the graph is redrawn only on every 102nd sample to keep up with the
+                    ' data rate.
+                    If samplesSinceRedraw > 100 Then
                         ZG1.AxisChange()
                         ZG1.Refresh()
-                        counter1 = 0
+                        samplesSinceRedraw = 0
                     Else
-                        counter1 = counter1 + 1
+                        samplesSinceRedraw = samplesSinceRedraw + 1
                     End If
 
 
@@ -247,7 +247,7 @@ Partial Public Class Main
 
                     txt_12Volt.Text = V12.ToString("f1")
                     ' The gauges and bars are redrawn on every 27th sample.
-                    If counter1 > 25 Then
+                    If samplesSinceRedraw > 25 Then
                         barthrust.Value = T
                         If LogPressure.Checked Then
                             barpressure.Value = P
@@ -257,9 +257,9 @@ Partial Public Class Main
                         ZGBar.AxisChange()
                         ZGBar.Refresh()
 
-                        counter1 = 0
+                        samplesSinceRedraw = 0
                     Else
-                        counter1 = counter1 + 1
+                        samplesSinceRedraw = samplesSinceRedraw + 1
                     End If
                 End If
 
@@ -277,7 +277,7 @@ Partial Public Class Main
         Dim pane As GraphPane = ZG1.GraphPane
         Dim thrustCurve As New PointPairList
         Dim pressureCurve As New PointPairList
-        Dim emfCurve As New PointPairList
+        Dim wraspCurve As New PointPairList
         Dim DutyCycleCurve As New PointPairList
         Dim TempCurve As New PointPairList
         Try
@@ -325,7 +325,7 @@ Partial Public Class Main
             ' Pressure is plotted against the blue right-hand axis.
             myCurve.IsY2Axis = True
 
-            myCurve = pane.AddCurve("WRASP", emfCurve, Color.DarkRed, SymbolType.XCross)
+            myCurve = pane.AddCurve("WRASP", wraspCurve, Color.DarkRed, SymbolType.XCross)
             ' The WRASP curve is kept out of the legend.
             myCurve.Label.IsVisible = False
 
@@ -488,7 +488,7 @@ Partial Public Class Main
         Return DataFilePath
 
     End Function
-    Private Sub OpenToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles OpenFileMenuItem.Click
+    Private Sub OpenFileMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles OpenFileMenuItem.Click
         AskToSaveData()
 
         OpenFileDialog1.InitialDirectory = SetCurrentPath()

@@ -100,7 +100,7 @@ Partial Public Class Main
         Public pts As List(Of TimeThrust)
     End Structure
 
-    'Module-level variable to store the current script filename in
+    'Folder of the last test file opened or saved, where the file dialogs start
     Public CurrentPath As String
 
     'Module-level variables to store calculation start and end times

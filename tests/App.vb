@@ -2,7 +2,7 @@ Imports System.Globalization
 Imports System.Text
 
 ''' <summary>
-''' The program's window, started once per test run as Sub Main starts it (Form1_Load ends the
+''' The program's window, started once per test run as Sub Main starts it (Main_Load ends the
 ''' process when its mutex is held), with the logger stand-in pointed at DeviceFile and a made-up
 ''' burn named on the command line. Every touch of a control goes through UI on the window's thread.
 ''' </summary>
