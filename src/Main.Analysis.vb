@@ -40,7 +40,6 @@ Partial Public Class Main
         Catch
             MsgBox("There was a problem analyzing this curve.", MsgBoxStyle.Critical)
         End Try
-        Exit Sub
 
     End Sub
     Private Sub AnalysePartialCurve(ByVal s As Single, ByVal e As Single)
@@ -200,7 +199,6 @@ Partial Public Class Main
         Dim ImpulseTarget As Double
         Dim CaseEndPt As Double
         Dim candidateImpulse As Double
-        Dim candidateAvgThrust As Double
         Dim StartAdjustImpulse As Double
         Dim AdjustedThrust As Double
         Dim BurnStartlocation As Integer
@@ -209,9 +207,6 @@ Partial Public Class Main
         Dim SampleTime As Double
         Dim StartLoc As Integer
         Dim EndLoc As Integer
-        Dim TargetThrust As Double
-        Dim Thresh As Double
-        Thresh = 1.1
         ImpulseTarget = 0
         CaseEndPt = 0
         FuelSlope = 0
@@ -330,11 +325,9 @@ Partial Public Class Main
 
     End Function
     Private Function FindStart(ByVal l As List(Of ThrustPressure)) As Integer
-        Dim Burn_slope As Single
         Dim Index As Integer
         Dim maxpt As ThrustPressure
         Dim thresh As Double
-        Burn_slope = 0
         Index = 0
         maxpt = FindMax(l)
         thresh = 0.01 * maxpt.Thrust
@@ -383,7 +376,6 @@ Partial Public Class Main
 
     End Function
     Private Sub Crop(ByRef l As List(Of ThrustPressure))
-        Dim EstimatedStart As Double = 1.5 'estimated start of real pressure curve
         Dim SampleRate As Double
         Dim StartLoc As Integer
         Dim EndLoc As Integer
@@ -457,7 +449,7 @@ Partial Public Class Main
         If Control.ModifierKeys = Keys.Shift Then
             ' A Shift press in Wrasp mode does not start a selection.
             If DoingWrasp = False Then
-                Dim p As New PointF(CType(e.X, Single), CType(e.Y, Single))
+                Dim p As New PointF(e.X, e.Y)
                 Dim myPane As GraphPane = zg1Control.MasterPane.FindChartRect(p)
                 ' Make sure the point is within a ChartRect
 
@@ -475,7 +467,7 @@ Partial Public Class Main
         End If
     End Function
     Private Function ZedGraphControl_MouseMoveEvent(ByVal sender As ZedGraph.ZedGraphControl, ByVal e As System.Windows.Forms.MouseEventArgs) As Boolean Handles ZG1.MouseMoveEvent
-        Dim p As New PointF(CType(e.X, Single), CType(e.Y, Single))
+        Dim p As New PointF(e.X, e.Y)
         Dim myPane As GraphPane = sender.MasterPane.FindChartRect(p)
         ' Make sure the point is within a ChartRect
 
@@ -494,7 +486,7 @@ Partial Public Class Main
         If Control.ModifierKeys = Keys.Control Then
             Dim curve As CurveItem = Nothing
             Dim index As Integer
-            Dim p As New PointF(CType(e.X, Single), CType(e.Y, Single))
+            Dim p As New PointF(e.X, e.Y)
             Dim myPane As GraphPane = zgControl.GraphPane
 
             If myPane.FindNearestPoint(p, ZG1.GraphPane.CurveList("Wrasp"), curve, index) Then
@@ -512,7 +504,7 @@ Partial Public Class Main
         If startPt <> Nothing AndAlso Control.ModifierKeys = Keys.Shift Then
             'Estimate the time that ends the grab - if they already started
             'X,Y - point clicked
-            Dim p As New PointF(CType(e.X, Single), CType(e.Y, Single))
+            Dim p As New PointF(e.X, e.Y)
 
             Dim myPane As GraphPane = zgControl.MasterPane.FindChartRect(p)
             ' Make sure the point is within a ChartRect
@@ -542,7 +534,7 @@ Partial Public Class Main
         If DoingWrasp = True Then
             'Snap the wrasp datapoint to the nearest time stamp
             Dim mypt As Integer
-            Dim p As New PointF(CType(e.X, Single), CType(e.Y, Single))
+            Dim p As New PointF(e.X, e.Y)
             Dim myPane As GraphPane = zgControl.MasterPane.FindChartRect(p)
             Try
                 ' A release outside any chart rect fails here or below and ends in the empty

@@ -30,7 +30,6 @@ Partial Public Class Main
       DisplaySelectedCurve()
       AddSubTitle(Path.GetFileNameWithoutExtension(fname))
       CurrentPath = Path.GetDirectoryName(fname)
-      outfile.Close()
       End Using
     Catch
       MsgBox("There was a problem opening " & fname, MsgBoxStyle.Critical)
@@ -259,10 +258,10 @@ Partial Public Class Main
       .WriteElementString("MotorClass", MotorClass.Text)
       .WriteElementString("Trimmed", Trimmed.ToString)
       .WriteElementString("Analysed", Analysed.ToString)
-      .WriteElementString("SelectedAvgThrust", CSng(SelectedAvg.Thrust).ToString("f2"))
-      .WriteElementString("SelectedAvgPressure", CSng(SelectedAvg.Pressure).ToString("f2"))
-      .WriteElementString("SelectedAvgStartTime", CSng(SelectedAvgStartTime).ToString("f2"))
-      .WriteElementString("SelectedAvgEndTime", CSng(SelectedAvgEndTime).ToString("f2"))
+      .WriteElementString("SelectedAvgThrust", SelectedAvg.Thrust.ToString("f2"))
+      .WriteElementString("SelectedAvgPressure", SelectedAvg.Pressure.ToString("f2"))
+      .WriteElementString("SelectedAvgStartTime", SelectedAvgStartTime.ToString("f2"))
+      .WriteElementString("SelectedAvgEndTime", SelectedAvgEndTime.ToString("f2"))
 
 
       .WriteElementString("Metric", Metric.ToString)

@@ -49,7 +49,6 @@ Partial Public Class Main
         If Not ok Then
             End
         End If
-        GC.KeepAlive(instanceMutex)
 
 
         ' Upgrade runs only while IUpgraded is False. The flag is written to disk by the Save call
@@ -175,17 +174,17 @@ Partial Public Class Main
                 ' The logger sends each reading as two bytes, low byte first, and byte 0 is not
                 ' read here. For example, data(1)=52 and data(2)=18 give 52 + 18*256 = 4660 raw
                 ' counts.
-                lastThrust = Val(args.data(1)) + Val((args.data(2) * 256))
-                lastPressure = Val(args.data(3)) + Val((args.data(4) * 256))
+                lastThrust = args.data(1) + args.data(2) * 256
+                lastPressure = args.data(3) + args.data(4) * 256
 
                 ' The supply voltage is raw counts * 15 / 4096 + 0.7. For example, a raw value of
                 ' 3000 gives 10.99 + 0.7 = 11.69, which is shown as "11.7".
-                Dim V12 As Single = ((Val(args.data(5)) + Val(args.data(6) * 256)) * 15 / 4096) + 0.7
+                Dim V12 As Single = ((args.data(5) + args.data(6) * 256) * 15 / 4096) + 0.7
 
                 Dim Temp As Double
                 Dim P As Double
                 Dim T As Double
-                Temp = CInt(Val(args.data(7)) + Val(args.data(8) * 256))
+                Temp = args.data(7) + args.data(8) * 256
                 ' A slope of zero or less counts as uncalibrated, so raw counts pass straight
                 ' through. Only calibrated thrust is clamped at zero; pressure may still go
                 ' negative.
@@ -278,8 +277,6 @@ Partial Public Class Main
         Dim thrustCurve As New PointPairList
         Dim pressureCurve As New PointPairList
         Dim wraspCurve As New PointPairList
-        Dim DutyCycleCurve As New PointPairList
-        Dim TempCurve As New PointPairList
         Try
             'Initialize
             With pane
@@ -497,7 +494,7 @@ Partial Public Class Main
         OpenFileDialog1.FileName = ""
         OpenFileDialog1.Filter = "MTD1 Files|*.mtd1;*.MTD1"
         If OpenFileDialog1.ShowDialog() = DialogResult.OK Then
-            OpenFileFromPath((OpenFileDialog1.FileName))
+            OpenFileFromPath(OpenFileDialog1.FileName)
         End If
         ZG1.AxisChange()
         ZG1.Invalidate()

@@ -72,7 +72,7 @@ Public Class Wrasp_Info
             ' any locale.
             sw.WriteLine(.WraspInfo.MotorName & " " & .WraspInfo.Diameter.ToString & " " & .WraspInfo.Length.ToString & " " & _
             .WraspInfo.Delays & " " & .WraspInfo.PropelWt.ToString("f4", Globalization.CultureInfo.InvariantCulture) & " " & .WraspInfo.TotalWt.ToString("f4", Globalization.CultureInfo.InvariantCulture) & " " & .WraspInfo.Manufacturer)
-            For x As Integer = 0 To BRINERA.Main.WraspInfo.pts.Count - 1
+            For x As Integer = 0 To .WraspInfo.pts.Count - 1
                 ' Thrust is scaled by the factor chosen in Load. With a factor of 4.448, a thrust
                 ' of 10 is written as 44.4800. Time gets 3 decimals, then two spaces.
                 sw.WriteLine(.WraspInfo.pts(x).time.ToString("f3", Globalization.CultureInfo.InvariantCulture) & "  " & (.WraspInfo.pts(x).thrust * conversionFactor).ToString("f4", Globalization.CultureInfo.InvariantCulture))
