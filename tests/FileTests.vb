@@ -1,7 +1,7 @@
 Imports ZedGraph
 
 ''' <summary>Start, open, save, trim, analyze, selected average, about and the graph's menu.</summary>
-Public Class FileJobsTests
+Public Class FileTests
 
     Private Shared Function ThrustCurve() As CurveItem
         Return Main.ZG1.GraphPane.CurveList("Thrust")

@@ -1,7 +1,7 @@
 Imports System.Globalization
 
 ''' <summary>Logger status, live readings, calibration and recording through the logger stand-in.</summary>
-Public Class LoggerJobsTests
+Public Class LoggerTests
 
     Private Shared Function Volts(ByVal supply As Integer) As String
         Return (supply * 15 / 4096 + 0.7).ToString("f1")

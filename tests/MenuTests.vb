@@ -1,5 +1,5 @@
 ''' <summary>Units, Revise Propellant Info, the WRASP file, Export to Clipboard and printing.</summary>
-Public Class MenuJobsTests
+Public Class MenuTests
 
     Private Shared Function Captions() As String
         Return UI(Function() Main.ZG1.GraphPane.YAxis.Title.Text & " " & Main.ZGBar.GraphPane.YAxis.Title.Text & " " & Main.Label18.Text & " " & Main.Label19.Text & " " & Main.Label25.Text)
