@@ -64,6 +64,7 @@ Public Class Wrasp_Info
         ' An existing file of that name is overwritten.
         Dim fp As New IO.FileStream(filename, IO.FileMode.Create)
         Dim sw As New IO.StreamWriter(fp)
+        Dim invariant As Globalization.CultureInfo = Globalization.CultureInfo.InvariantCulture
 
         'we now write the info
         With Main
@@ -71,11 +72,11 @@ Public Class Wrasp_Info
             ' and total weight to 4 decimals, then manufacturer. Numbers take a decimal point in
             ' any locale.
             sw.WriteLine(.WraspInfo.MotorName & " " & .WraspInfo.Diameter.ToString & " " & .WraspInfo.Length.ToString & " " & _
-            .WraspInfo.Delays & " " & .WraspInfo.PropelWt.ToString("f4", Globalization.CultureInfo.InvariantCulture) & " " & .WraspInfo.TotalWt.ToString("f4", Globalization.CultureInfo.InvariantCulture) & " " & .WraspInfo.Manufacturer)
+            .WraspInfo.Delays & " " & .WraspInfo.PropelWt.ToString("f4", invariant) & " " & .WraspInfo.TotalWt.ToString("f4", invariant) & " " & .WraspInfo.Manufacturer)
             For x As Integer = 0 To .WraspInfo.pts.Count - 1
                 ' Thrust is scaled by the factor chosen in Load. With a factor of 4.448, a thrust
                 ' of 10 is written as 44.4800. Time gets 3 decimals, then two spaces.
-                sw.WriteLine(.WraspInfo.pts(x).time.ToString("f3", Globalization.CultureInfo.InvariantCulture) & "  " & (.WraspInfo.pts(x).thrust * conversionFactor).ToString("f4", Globalization.CultureInfo.InvariantCulture))
+                sw.WriteLine(.WraspInfo.pts(x).time.ToString("f3", invariant) & "  " & (.WraspInfo.pts(x).thrust * conversionFactor).ToString("f4", invariant))
             Next
         End With
         sw.Flush()
